@@ -1,6 +1,9 @@
 Imports System.Drawing.Imaging
 
 Public Class Form1
+    Dim source As Bitmap
+    Dim infostring As String
+
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim sourcefilename As String
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
