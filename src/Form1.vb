@@ -8,7 +8,10 @@ Public Class Form1
         Dim sourcefilename As String
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             sourcefilename = OpenFileDialog1.FileName
-            source = New Bitmap(sourcefilename)
+            ' A 32 bpp copy: Mono's libgdiplus crashes rotating a 24 bpp bitmap once it has been drawn.
+            Using original As New Bitmap(sourcefilename)
+                source = New Bitmap(original)
+            End Using
             ' Images two pixels tall or less are ignored, which also keeps resizeimage from
             ' dividing by a zero height.
             If source.Height > 2 Then
