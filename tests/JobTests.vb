@@ -50,8 +50,7 @@ Public Class JobTests
             Assert.Equal(New Size(1920, 960), program.Shown)
             Assert.Equal("original image height was 3000 pixels      original image width was 6000 pixels", program.Read(Function() main.Label5.Text))
 
-            program.Click(main.Button1)
-            program.Answer("Open", Session.Photo("small.jpg", 800, 600))
+            program.SelectImage(Session.Photo("small.jpg", 800, 600))
             Assert.Contains("enlarged", program.Message("Size Warning"))
             Assert.Equal(New Size(1440, 1080), program.Shown)
 
