@@ -10,6 +10,7 @@ Public Class Form1
             sourcefilename = OpenFileDialog1.FileName
             ' A 32 bpp copy: Mono's libgdiplus crashes rotating a 24 bpp bitmap once it has been drawn.
             Using original As New Bitmap(sourcefilename)
+                If source IsNot Nothing Then source.Dispose()
                 source = New Bitmap(original)
             End Using
             ' Images two pixels tall or less are ignored, which also keeps resizeimage from
@@ -126,8 +127,11 @@ Public Class Form1
 
         ' Drawn one pixel past each edge; the extra row and column fall outside the bitmap.
         graphic.DrawImage(source, 0, 0, finalwidth + 1, finalheight + 1)
+        graphic.Dispose()
 
+        Dim previous As Image = PictureBox1.Image
         PictureBox1.Image = drawing
+        If previous IsNot Nothing Then previous.Dispose()
         PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
 
         Label3.Text = "height = " & finalheight & " pixels"
