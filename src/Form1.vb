@@ -5,11 +5,9 @@ Public Class Form1
     Dim infostring As String
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim sourcefilename As String
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            sourcefilename = OpenFileDialog1.FileName
             ' A 32 bpp copy: Mono's libgdiplus crashes rotating a 24 bpp bitmap once it has been drawn.
-            Using original As New Bitmap(sourcefilename)
+            Using original As New Bitmap(OpenFileDialog1.FileName)
                 If source IsNot Nothing Then source.Dispose()
                 source = New Bitmap(original)
             End Using
