@@ -1,7 +1,7 @@
 ' Windows Forms under Mono wants one UI thread at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' The jobs of ../shared/JOBS.md, each through the started program.
+' The program's jobs, each through the started program.
 Public Class JobTests
 
     <Fact>
